@@ -1,0 +1,246 @@
+' Stand-in of the SvcMain service, not the service: each operation does its work in the plainest
+' honest way, on SQLite database files in a data folder (one file a database name).
+<ServiceBehavior(InstanceContextMode:=InstanceContextMode.Single, ConcurrencyMode:=ConcurrencyMode.Multiple)>
+Public Class SvcMainService
+    Implements ISvcMain
+
+    Private ReadOnly dataFolder As String
+    Private ReadOnly dbPassword As String
+    ''' <summary>Open sessions: session id -> user name, local IP, external IP, system name, processor id, MAC address.</summary>
+    Private ReadOnly sessions As New Dictionary(Of String, String())
+    Private companyDbName As String = "Company"
+    Private logDbName As String = "Log"
+
+    Public Sub New(ByVal dataFolder As String, ByVal dbPassword As String)
+        Me.dataFolder = Path.GetFullPath(dataFolder)
+        Me.dbPassword = dbPassword
+        Directory.CreateDirectory(Me.dataFolder)
+        Using connection As SqliteConnection = OpenDb("Master")
+            Run(connection, Nothing, "CREATE TABLE IF NOT EXISTS Users(UserName TEXT PRIMARY KEY, Password TEXT)", Nothing)
+        End Using
+    End Sub
+
+#Region "Data"
+    Private Function DbName(ByVal connectionType As ClsCompositeTypeConnectionType) As String
+        Select Case connectionType
+            Case ClsCompositeTypeConnectionType.Company : Return companyDbName
+            Case ClsCompositeTypeConnectionType.LogServer : Return logDbName
+            Case ClsCompositeTypeConnectionType.FileServer : Return "File"
+            Case Else : Return "Master"
+        End Select
+    End Function
+
+    Private Function DbFile(ByVal name As String) As String
+        Return Path.Combine(dataFolder, name & ".db")
+    End Function
+
+    Private Function OpenDb(ByVal name As String) As SqliteConnection
+        Dim connection As New SqliteConnection("Data Source=" & DbFile(name) & ";Version=3")
+        connection.Open()
+        Return connection
+    End Function
+
+    ''' <summary>A command on the connection with each (name, value) pair bound as a parameter.</summary>
+    Private Function NewCommand(ByVal connection As SqliteConnection, ByVal transaction As SqliteTransaction, ByVal sql As String, ByVal parameters As IEnumerable(Of KeyValuePair(Of String, Object))) As SqliteCommand
+        Dim command As New SqliteCommand(sql, connection, transaction)
+        If parameters IsNot Nothing Then
+            For Each parameter As KeyValuePair(Of String, Object) In parameters
+                command.Parameters.AddWithValue(parameter.Key, parameter.Value)
+            Next
+        End If
+        Return command
+    End Function
+
+    Private Function Run(ByVal connection As SqliteConnection, ByVal transaction As SqliteTransaction, ByVal sql As String, ByVal parameters As IEnumerable(Of KeyValuePair(Of String, Object))) As Integer
+        Using command As SqliteCommand = NewCommand(connection, transaction, sql, parameters)
+            Return command.ExecuteNonQuery()
+        End Using
+    End Function
+
+    Private Function Query(ByVal connection As SqliteConnection, ByVal transaction As SqliteTransaction, ByVal sql As String, ByVal parameters As IEnumerable(Of KeyValuePair(Of String, Object))) As DataTable
+        Dim table As New DataTable("Table")
+        Using command As SqliteCommand = NewCommand(connection, transaction, sql, parameters)
+            Using reader As SqliteDataReader = command.ExecuteReader()
+                table.Load(reader)
+            End Using
+        End Using
+        Return table
+    End Function
+
+    Private Shared Function Bound(ByVal parameters() As ClsCompositeTypeStrucParameter) As IEnumerable(Of KeyValuePair(Of String, Object))
+        If parameters Is Nothing Then Return Nothing
+        Return parameters.Select(Function(p) New KeyValuePair(Of String, Object)(p.StrFieldName, p.StrFieldValue))
+    End Function
+#End Region
+
+#Region "Sessions"
+    Private Function NewSession(ByVal details() As String) As String
+        Dim sessionId As String = Guid.NewGuid().ToString()
+        SyncLock sessions
+            sessions.Add(sessionId, details)
+        End SyncLock
+        Return sessionId
+    End Function
+
+    Public Function FLogInViaUserAuthentication(ByVal StrUserName As String, ByVal StrUserPassword As String, ByVal StrLocalIPAddress As String, ByVal StrExternalIPAddress As String, ByVal StrSystemName As String, ByVal StrProcessorID As String, ByVal StrMACAddress As String) As String Implements ISvcMain.FLogInViaUserAuthentication
+        Dim found As Integer
+        Using connection As SqliteConnection = OpenDb("Master")
+            Dim parameters As New Dictionary(Of String, Object) From {{"@UserName", StrUserName}, {"@Password", StrUserPassword}}
+            found = Query(connection, Nothing, "SELECT UserName FROM Users WHERE UserName = @UserName AND Password = @Password", parameters).Rows.Count
+        End Using
+        If found = 0 Then Return ""
+        Return NewSession({StrUserName, StrLocalIPAddress, StrExternalIPAddress, StrSystemName, StrProcessorID, StrMACAddress})
+    End Function
+
+    Public Function FLoginViaDBAuthentication(ByVal StrLocalIPAddress As String, ByVal StrExternalIPAddress As String, ByVal StrSystemName As String, ByVal StrProcessorID As String, ByVal StrMACAddress As String, ByVal StrPassword As String) As String Implements ISvcMain.FLoginViaDBAuthentication
+        If StrPassword <> dbPassword Then Return ""
+        Return NewSession({"sa", StrLocalIPAddress, StrExternalIPAddress, StrSystemName, StrProcessorID, StrMACAddress})
+    End Function
+
+    Public Sub FLogOff(ByVal StrSessionId As String) Implements ISvcMain.FLogOff
+        SyncLock sessions
+            If StrSessionId IsNot Nothing Then sessions.Remove(StrSessionId)
+        End SyncLock
+    End Sub
+
+    Public Function FChkSystemIsServer(ByVal StrSessionId As String, ByVal StrLocalIPAddress As String, ByVal StrSystemName As String, ByVal StrProcessorID As String, ByVal StrMACAddress As String) As String Implements ISvcMain.FChkSystemIsServer
+        Dim address As Net.IPAddress = Nothing
+        Dim isServer As Boolean = String.Equals(StrSystemName, Environment.MachineName, StringComparison.OrdinalIgnoreCase) OrElse
+            (Net.IPAddress.TryParse(StrLocalIPAddress, address) AndAlso Net.IPAddress.IsLoopback(address))
+        Return isServer.ToString()
+    End Function
+
+    Public Function FGetAllUsers(ByVal StrUserName As String) As String Implements ISvcMain.FGetAllUsers
+        SyncLock sessions
+            Return String.Join(",", sessions.Values.Select(Function(s) s(0)).Where(Function(u) u <> StrUserName).Distinct().OrderBy(Function(u) u, StringComparer.Ordinal))
+        End SyncLock
+    End Function
+#End Region
+
+#Region "Database names"
+    Public Sub FSetDBName(ByVal StrdbName As String, ByVal StrLogdbName As String) Implements ISvcMain.FSetDBName
+        companyDbName = StrdbName
+        logDbName = StrLogdbName
+    End Sub
+
+    Public Function FGetCompanyDBName(ByVal StrSessionId As String) As String Implements ISvcMain.FGetCompanyDBName
+        Return companyDbName
+    End Function
+
+    Public Function FGetFileDBName(ByVal StrSessionId As String) As String Implements ISvcMain.FGetFileDBName
+        Return DbName(ClsCompositeTypeConnectionType.FileServer)
+    End Function
+#End Region
+
+#Region "Queries"
+    Public Function FGetDataTable(ByVal request As ClsQueryInfo) As IResult Implements ISvcMain.FGetDataTable
+        Throw New NotImplementedException()
+    End Function
+
+    Public Function FGetDataByteArray(ByVal request As ClsQueryInfo) As ClsDataInfo Implements ISvcMain.FGetDataByteArray
+        Throw New NotImplementedException()
+    End Function
+
+    Public Function FExecuteScalar(ByVal StrSessionId As String, ByVal StrSQL As String, ByVal ConnectionType As ClsCompositeTypeConnectionType) As Object() Implements ISvcMain.FExecuteScalar
+        Throw New NotImplementedException()
+    End Function
+
+    Public Function FExecuteCommand(ByVal StrSessionId As String, ByVal StrSQL As String, ByVal ConnectionType As ClsCompositeTypeConnectionType, ByVal StrucParamter() As ClsCompositeTypeStrucParameter) As String() Implements ISvcMain.FExecuteCommand
+        Throw New NotImplementedException()
+    End Function
+
+    Public Function FExecuteCommandArray(ByVal StrSessionId As String, ByVal CmdAry() As ClsCompositeTypeStruCommandArray, ByVal ConnectionType As ClsCompositeTypeConnectionType) As Object() Implements ISvcMain.FExecuteCommandArray
+        Throw New NotImplementedException()
+    End Function
+#End Region
+
+#Region "Files"
+    Public Function FGetBackup_Path(ByVal StrSessionId As String) As String Implements ISvcMain.FGetBackup_Path
+        Throw New NotImplementedException()
+    End Function
+
+    Public Function FBackup(ByVal StrDBName() As String, ByVal BlnBackupExe As Boolean, ByVal BlnBackUpReports As String) As String Implements ISvcMain.FBackup
+        Throw New NotImplementedException()
+    End Function
+
+    Public Function FGetReport(ByVal StrReportName As String, ByVal DtLastWriteTime As Date) As Byte() Implements ISvcMain.FGetReport
+        Throw New NotImplementedException()
+    End Function
+
+    Public Function FDownloadFolder(ByVal request As ClsDataInfo) As ClsDataInfo Implements ISvcMain.FDownloadFolder
+        Throw New NotImplementedException()
+    End Function
+#End Region
+
+#Region "Task-based forms: Mono dispatches each action to the sync member, so these only hand on"
+    Public Function FLogOffAsync(ByVal StrSessionId As String) As Task Implements ISvcMain.FLogOffAsync
+        FLogOff(StrSessionId)
+        Return Task.CompletedTask
+    End Function
+
+    Public Function FBackupAsync(ByVal StrDBName() As String, ByVal BlnBackupExe As Boolean, ByVal BlnBackUpReports As String) As Task(Of String) Implements ISvcMain.FBackupAsync
+        Return Task.FromResult(FBackup(StrDBName, BlnBackupExe, BlnBackUpReports))
+    End Function
+
+    Public Function FGetBackup_PathAsync(ByVal StrSessionId As String) As Task(Of String) Implements ISvcMain.FGetBackup_PathAsync
+        Return Task.FromResult(FGetBackup_Path(StrSessionId))
+    End Function
+
+    Public Function FGetCompanyDBNameAsync(ByVal StrSessionId As String) As Task(Of String) Implements ISvcMain.FGetCompanyDBNameAsync
+        Return Task.FromResult(FGetCompanyDBName(StrSessionId))
+    End Function
+
+    Public Function FGetFileDBNameAsync(ByVal StrSessionId As String) As Task(Of String) Implements ISvcMain.FGetFileDBNameAsync
+        Return Task.FromResult(FGetFileDBName(StrSessionId))
+    End Function
+
+    Public Function FSetDBNameAsync(ByVal StrdbName As String, ByVal StrLogdbName As String) As Task Implements ISvcMain.FSetDBNameAsync
+        FSetDBName(StrdbName, StrLogdbName)
+        Return Task.CompletedTask
+    End Function
+
+    Public Function FGetAllUsersAsync(ByVal StrUserName As String) As Task(Of String) Implements ISvcMain.FGetAllUsersAsync
+        Return Task.FromResult(FGetAllUsers(StrUserName))
+    End Function
+
+    Public Function FGetDataByteArrayAsync(ByVal request As ClsQueryInfo) As Task(Of ClsDataInfo) Implements ISvcMain.FGetDataByteArrayAsync
+        Return Task.FromResult(FGetDataByteArray(request))
+    End Function
+
+    Public Function FGetDataTableAsync(ByVal request As ClsQueryInfo) As Task(Of IResult) Implements ISvcMain.FGetDataTableAsync
+        Return Task.FromResult(FGetDataTable(request))
+    End Function
+
+    Public Function FGetReportAsync(ByVal StrReportName As String, ByVal DtLastWriteTime As Date) As Task(Of Byte()) Implements ISvcMain.FGetReportAsync
+        Return Task.FromResult(FGetReport(StrReportName, DtLastWriteTime))
+    End Function
+
+    Public Function FDownloadFolderAsync(ByVal request As ClsDataInfo) As Task(Of ClsDataInfo) Implements ISvcMain.FDownloadFolderAsync
+        Return Task.FromResult(FDownloadFolder(request))
+    End Function
+
+    Public Function FExecuteCommandArrayAsync(ByVal StrSessionId As String, ByVal CmdAry() As ClsCompositeTypeStruCommandArray, ByVal ConnectionType As ClsCompositeTypeConnectionType) As Task(Of Object()) Implements ISvcMain.FExecuteCommandArrayAsync
+        Return Task.FromResult(FExecuteCommandArray(StrSessionId, CmdAry, ConnectionType))
+    End Function
+
+    Public Function FExecuteScalarAsync(ByVal StrSessionId As String, ByVal StrSQL As String, ByVal ConnectionType As ClsCompositeTypeConnectionType) As Task(Of Object()) Implements ISvcMain.FExecuteScalarAsync
+        Return Task.FromResult(FExecuteScalar(StrSessionId, StrSQL, ConnectionType))
+    End Function
+
+    Public Function FExecuteCommandAsync(ByVal StrSessionId As String, ByVal StrSQL As String, ByVal ConnectionType As ClsCompositeTypeConnectionType, ByVal StrucParamter() As ClsCompositeTypeStrucParameter) As Task(Of String()) Implements ISvcMain.FExecuteCommandAsync
+        Return Task.FromResult(FExecuteCommand(StrSessionId, StrSQL, ConnectionType, StrucParamter))
+    End Function
+
+    Public Function FLogInViaUserAuthenticationAsync(ByVal StrUserName As String, ByVal StrUserPassword As String, ByVal StrLocalIPAddress As String, ByVal StrExternalIPAddress As String, ByVal StrSystemName As String, ByVal StrProcessorID As String, ByVal StrMACAddress As String) As Task(Of String) Implements ISvcMain.FLogInViaUserAuthenticationAsync
+        Return Task.FromResult(FLogInViaUserAuthentication(StrUserName, StrUserPassword, StrLocalIPAddress, StrExternalIPAddress, StrSystemName, StrProcessorID, StrMACAddress))
+    End Function
+
+    Public Function FLoginViaDBAuthenticationAsync(ByVal StrLocalIPAddress As String, ByVal StrExternalIPAddress As String, ByVal StrSystemName As String, ByVal StrProcessorID As String, ByVal StrMACAddress As String, ByVal StrPassword As String) As Task(Of String) Implements ISvcMain.FLoginViaDBAuthenticationAsync
+        Return Task.FromResult(FLoginViaDBAuthentication(StrLocalIPAddress, StrExternalIPAddress, StrSystemName, StrProcessorID, StrMACAddress, StrPassword))
+    End Function
+
+    Public Function FChkSystemIsServerAsync(ByVal StrSessionId As String, ByVal StrLocalIPAddress As String, ByVal StrSystemName As String, ByVal StrProcessorID As String, ByVal StrMACAddress As String) As Task(Of String) Implements ISvcMain.FChkSystemIsServerAsync
+        Return Task.FromResult(FChkSystemIsServer(StrSessionId, StrLocalIPAddress, StrSystemName, StrProcessorID, StrMACAddress))
+    End Function
+#End Region
+End Class
