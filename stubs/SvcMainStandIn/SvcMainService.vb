@@ -21,6 +21,13 @@ Public Class SvcMainService
     End Sub
 
 #Region "Data"
+    ''' <summary>The database of connectionType, opened for an open session; else it fails with "Session not found".</summary>
+    Private Function OpenFor(ByVal sessionId As String, ByVal connectionType As ClsCompositeTypeConnectionType) As SqliteConnection
+        SyncLock sessions
+            If sessionId Is Nothing OrElse Not sessions.ContainsKey(sessionId) Then Throw New InvalidOperationException("Session not found")
+        End SyncLock
+        Return OpenDb(DbName(connectionType))
+    End Function
     Private Function DbName(ByVal connectionType As ClsCompositeTypeConnectionType) As String
         Select Case connectionType
             Case ClsCompositeTypeConnectionType.Company : Return companyDbName
@@ -134,19 +141,53 @@ Public Class SvcMainService
 
 #Region "Queries"
     Public Function FGetDataTable(ByVal request As ClsQueryInfo) As IResult Implements ISvcMain.FGetDataTable
-        Throw New NotImplementedException()
+        Try
+            Using connection As SqliteConnection = OpenFor(request.StrSessionId, request.ConnnectionType)
+                Return New IResult(True, Query(connection, Nothing, request.StrSQL, Bound(request.StrucPara)), "")
+            End Using
+        Catch ex As Exception
+            Return New IResult(False, Nothing, ex.Message)
+        End Try
     End Function
 
+    ''' <summary>The first column of the first row: a Byte() as it is, any other value as its UTF-8 text.</summary>
     Public Function FGetDataByteArray(ByVal request As ClsQueryInfo) As ClsDataInfo Implements ISvcMain.FGetDataByteArray
-        Throw New NotImplementedException()
+        Try
+            Using connection As SqliteConnection = OpenFor(request.StrSessionId, request.ConnnectionType)
+                Dim table As DataTable = Query(connection, Nothing, request.StrSQL, Bound(request.StrucPara))
+                Dim bytes As Byte() = {}
+                If table.Rows.Count > 0 Then
+                    Dim value As Object = table.Rows(0)(0)
+                    bytes = If(TypeOf value Is Byte(), DirectCast(value, Byte()), Text.Encoding.UTF8.GetBytes(value.ToString()))
+                End If
+                Return New ClsDataInfo(bytes.Length, New MemoryStream(bytes))
+            End Using
+        Catch ex As Exception
+            Return New ClsDataInfo(-1, New MemoryStream())
+        End Try
     End Function
 
     Public Function FExecuteScalar(ByVal StrSessionId As String, ByVal StrSQL As String, ByVal ConnectionType As ClsCompositeTypeConnectionType) As Object() Implements ISvcMain.FExecuteScalar
-        Throw New NotImplementedException()
+        Try
+            Using connection As SqliteConnection = OpenFor(StrSessionId, ConnectionType)
+                Using command As SqliteCommand = NewCommand(connection, Nothing, StrSQL, Nothing)
+                    Dim value As Object = command.ExecuteScalar()
+                    Return New Object() {True, If(IsDBNull(value), Nothing, value)}
+                End Using
+            End Using
+        Catch ex As Exception
+            Return New Object() {False, ex.Message}
+        End Try
     End Function
 
     Public Function FExecuteCommand(ByVal StrSessionId As String, ByVal StrSQL As String, ByVal ConnectionType As ClsCompositeTypeConnectionType, ByVal StrucParamter() As ClsCompositeTypeStrucParameter) As String() Implements ISvcMain.FExecuteCommand
-        Throw New NotImplementedException()
+        Try
+            Using connection As SqliteConnection = OpenFor(StrSessionId, ConnectionType)
+                Return New String() {"True", Run(connection, Nothing, StrSQL, Bound(StrucParamter)).ToString()}
+            End Using
+        Catch ex As Exception
+            Return New String() {"False", ex.Message}
+        End Try
     End Function
 
     Public Function FExecuteCommandArray(ByVal StrSessionId As String, ByVal CmdAry() As ClsCompositeTypeStruCommandArray, ByVal ConnectionType As ClsCompositeTypeConnectionType) As Object() Implements ISvcMain.FExecuteCommandArray
