@@ -75,7 +75,7 @@ Public Class SvcMainService
     End Function
 
     Private Shared Function Bound(ByVal parameters() As ClsCompositeTypeStrucParameter) As IEnumerable(Of KeyValuePair(Of String, Object))
-        If parameters Is Nothing Then Return Nothing
+        If parameters Is Nothing Then Return Enumerable.Empty(Of KeyValuePair(Of String, Object))()
         Return parameters.Select(Function(p) New KeyValuePair(Of String, Object)(p.StrFieldName, p.StrFieldValue))
     End Function
 #End Region
@@ -190,9 +190,101 @@ Public Class SvcMainService
         End Try
     End Function
 
+    ''' <summary>
+    ''' Runs the commands in order in one transaction. Each variable a command sets is bound as @name in
+    ''' every later command; log rows are written to the log database once the transaction commits.
+    ''' </summary>
     Public Function FExecuteCommandArray(ByVal StrSessionId As String, ByVal CmdAry() As ClsCompositeTypeStruCommandArray, ByVal ConnectionType As ClsCompositeTypeConnectionType) As Object() Implements ISvcMain.FExecuteCommandArray
-        Throw New NotImplementedException()
+        Dim variables As New Dictionary(Of String, Object)
+        Dim values As New List(Of Object) From {True}
+        Dim logRows As New List(Of Dictionary(Of String, Object))
+        Dim current As ClsCompositeTypeStruCommandArray = Nothing
+        Dim setVariable As Action(Of String, Object) = Sub(name, value)
+                                                           variables(name) = value
+                                                           values.Add(value)
+                                                       End Sub
+        Try
+            Using connection As SqliteConnection = OpenFor(StrSessionId, ConnectionType)
+                Using transaction As SqliteTransaction = connection.BeginTransaction()
+                    For Each current In CmdAry
+                        Dim parameters As Dictionary(Of String, Object) = variables.ToDictionary(Function(v) "@" & v.Key, Function(v) v.Value)
+                        For Each parameter As KeyValuePair(Of String, Object) In Bound(current.StrucParameter)
+                            parameters(parameter.Key) = parameter.Value
+                        Next
+                        Select Case current.EAAction
+                            Case ClsCompositeTypeEAction.IniVariable
+                                setVariable(current.StrVarName, current.ObjVarData)
+                            Case ClsCompositeTypeEAction.ExecuteNonQuery
+                                Run(connection, transaction, current.StrQuery, parameters)
+                            Case ClsCompositeTypeEAction.ExcuteScalar, ClsCompositeTypeEAction.GetDocIdFromMaster
+                                setVariable(current.StrVarName, AsDataType(Query(connection, transaction, current.StrQuery, parameters), current.EDDataType))
+                            Case ClsCompositeTypeEAction.ExcuteReader_SingleRow
+                                Dim table As DataTable = Query(connection, transaction, current.StrQuery, parameters)
+                                If table.Rows.Count > 0 Then
+                                    For Each column As DataColumn In table.Columns
+                                        setVariable(column.ColumnName, If(IsDBNull(table.Rows(0)(column)), Nothing, table.Rows(0)(column)))
+                                    Next
+                                End If
+                            Case ClsCompositeTypeEAction.Checking
+                                Dim value As Object = FirstValue(Query(connection, transaction, current.StrQuery, parameters))
+                                If value IsNot Nothing AndAlso Convert.ToDouble(value) <> 0 Then Return New Object() {False, current.IntMessageNo, current.StrMessage}
+                            Case ClsCompositeTypeEAction.GenerateNumberSystem
+                                Dim value As Object = FirstValue(Query(connection, transaction, current.StrQuery, parameters))
+                                setVariable(current.StrVarName, If(value Is Nothing, 1L, Convert.ToInt64(value) + 1))
+                            Case ClsCompositeTypeEAction.CommonParamter
+                                For Each parameter As ClsCompositeTypeStrucParameter In current.StrucParameter
+                                    setVariable(parameter.StrFieldName.TrimStart("@"c), parameter.StrFieldValue)
+                                Next
+                            Case ClsCompositeTypeEAction.LogMaintaince
+                                logRows.Add(LogRow(current.SturcSavingLOG))
+                        End Select
+                    Next
+                    transaction.Commit()
+                End Using
+            End Using
+            WriteLog(logRows)
+        Catch ex As Exception
+            Return New Object() {False, current.IntMessageNo, ex.Message}
+        End Try
+        Return values.ToArray()
     End Function
+
+    Private Shared Function FirstValue(ByVal table As DataTable) As Object
+        If table.Rows.Count = 0 OrElse IsDBNull(table.Rows(0)(0)) Then Return Nothing
+        Return table.Rows(0)(0)
+    End Function
+
+    Private Shared Function AsDataType(ByVal table As DataTable, ByVal dataType As ClsCompositeTypeEDataType) As Object
+        Dim value As Object = FirstValue(table)
+        Select Case dataType
+            Case ClsCompositeTypeEDataType.TDataTable : Return table
+            Case ClsCompositeTypeEDataType.TLong : Return If(value Is Nothing, Nothing, CObj(Convert.ToInt64(value)))
+            Case ClsCompositeTypeEDataType.TDouble : Return If(value Is Nothing, Nothing, CObj(Convert.ToDouble(value)))
+            Case Else : Return If(value Is Nothing, Nothing, value.ToString())
+        End Select
+    End Function
+
+    ''' <summary>One row of table Log, as parameters named after its columns.</summary>
+    Private Shared Function LogRow(ByVal detail As LogDetail) As Dictionary(Of String, Object)
+        Dim saving As ClsStructureStructSaving = detail.StrucSaving
+        Return New Dictionary(Of String, Object) From {
+            {"@LogTime", Date.Now.ToString("yyyy-MM-dd HH:mm:ss")}, {"@TransactionType", detail.TransactionType.ToString()}, {"@Mode", saving.Mode.ToString()},
+            {"@StrCode", saving.StrCode}, {"@StrDescription", saving.StrDescription}, {"@StrUserName", saving.StrUserName},
+            {"@StrSytemName", saving.StrSytemName}, {"@StrIPAddress", saving.StrIPAddress}, {"@StrV_No", saving.StrV_No},
+            {"@StrV_Date", saving.StrV_Date}, {"@StrVoucher_Desc", saving.StrVoucher_Desc}, {"@StrOldValue", saving.StrOldValue},
+            {"@StrNewValue", saving.StrNewValue}, {"@StrRecID", saving.StrRecID}, {"@StrSite_Code", saving.StrSite_Code}, {"@User_Remark", saving.User_Remark}}
+    End Function
+
+    Private Sub WriteLog(ByVal rows As List(Of Dictionary(Of String, Object)))
+        If rows.Count = 0 Then Return
+        Dim columns As String() = rows(0).Keys.Select(Function(k) k.Substring(1)).ToArray()
+        Using connection As SqliteConnection = OpenDb(logDbName)
+            Run(connection, Nothing, "CREATE TABLE IF NOT EXISTS Log(" & String.Join(", ", columns.Select(Function(c) c & " TEXT")) & ")", Nothing)
+            For Each row As Dictionary(Of String, Object) In rows
+                Run(connection, Nothing, "INSERT INTO Log(" & String.Join(", ", columns) & ") VALUES (" & String.Join(", ", row.Keys) & ")", row)
+            Next
+        End Using
+    End Sub
 #End Region
 
 #Region "Files"
