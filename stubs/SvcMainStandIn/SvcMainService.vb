@@ -289,19 +289,49 @@ Public Class SvcMainService
 
 #Region "Files"
     Public Function FGetBackup_Path(ByVal StrSessionId As String) As String Implements ISvcMain.FGetBackup_Path
-        Throw New NotImplementedException()
+        Return Path.Combine(dataFolder, "Backup")
     End Function
 
+    ''' <summary>
+    ''' Copies the named database files, and on request this program and the reports, into a new folder
+    ''' under the backup folder named by the time; returns that folder.
+    ''' </summary>
     Public Function FBackup(ByVal StrDBName() As String, ByVal BlnBackupExe As Boolean, ByVal BlnBackUpReports As String) As String Implements ISvcMain.FBackup
-        Throw New NotImplementedException()
+        Dim missing As String = StrDBName.FirstOrDefault(Function(name) Not File.Exists(DbFile(name)))
+        If missing IsNot Nothing Then Return "Database " & missing & " not found"
+        Dim files As List(Of String) = StrDBName.Select(AddressOf DbFile).ToList()
+        If BlnBackupExe Then files.Add(GetType(SvcMainService).Assembly.Location)
+        Dim reports As String = Path.Combine(dataFolder, "Reports")
+        If String.Equals(BlnBackUpReports, "True", StringComparison.OrdinalIgnoreCase) AndAlso Directory.Exists(reports) Then files.AddRange(Directory.GetFiles(reports))
+        Dim folder As String = Path.Combine(FGetBackup_Path(Nothing), Date.Now.ToString("yyyyMMddHHmmss"))
+        Directory.CreateDirectory(folder)
+        For Each source As String In files
+            File.Copy(source, Path.Combine(folder, Path.GetFileName(source)), True)
+        Next
+        Return folder
     End Function
 
+    ''' <summary>The report's bytes when it was written after DtLastWriteTime, an empty array when not, Nothing when there is no such report.</summary>
     Public Function FGetReport(ByVal StrReportName As String, ByVal DtLastWriteTime As Date) As Byte() Implements ISvcMain.FGetReport
-        Throw New NotImplementedException()
+        Dim report As String = Path.Combine(dataFolder, "Reports", StrReportName)
+        If Not File.Exists(report) Then Return Nothing
+        If File.GetLastWriteTime(report) > DtLastWriteTime Then Return File.ReadAllBytes(report)
+        Return New Byte() {}
     End Function
 
+    ''' <summary>The request's stream names a folder of the data folder as UTF-8 text; the reply's stream is a zip of that folder.</summary>
     Public Function FDownloadFolder(ByVal request As ClsDataInfo) As ClsDataInfo Implements ISvcMain.FDownloadFolder
-        Throw New NotImplementedException()
+        Dim folder As String = Path.Combine(dataFolder, New StreamReader(request.StmData, Text.Encoding.UTF8).ReadToEnd())
+        Dim zipped As New MemoryStream()
+        If Directory.Exists(folder) Then
+            Using zip As New ZipArchive(zipped, ZipArchiveMode.Create, True)
+                For Each source As String In Directory.GetFiles(folder, "*", SearchOption.AllDirectories)
+                    zip.CreateEntryFromFile(source, source.Substring(folder.Length).TrimStart(Path.DirectorySeparatorChar).Replace(Path.DirectorySeparatorChar, "/"c))
+                Next
+            End Using
+        End If
+        zipped.Position = 0
+        Return New ClsDataInfo(zipped.Length, zipped)
     End Function
 #End Region
 
