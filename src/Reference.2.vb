@@ -52,8 +52,10 @@ Public Class SvcMainClient
         MyBase.Channel.FLogOff(StrSessionId)
     End Sub
     
+    ' Mono's WCF client sends a Task-based operation under the method's own name (FLogOffAsync), which the
+    ' service doesn't know, so each XxxAsync member runs the sync operation on a task instead.
     Public Function FLogOffAsync(ByVal StrSessionId As String) As System.Threading.Tasks.Task Implements KickOff_V15.SVCMain.ISvcMain.FLogOffAsync
-        Return MyBase.Channel.FLogOffAsync(StrSessionId)
+        Return System.Threading.Tasks.Task.Run(Sub() MyBase.Channel.FLogOff(StrSessionId))
     End Function
     
     ''' <summary>
@@ -65,7 +67,7 @@ Public Class SvcMainClient
     End Function
     
     Public Function FBackupAsync(ByVal StrDBName() As String, ByVal BlnBackupExe As Boolean, ByVal BlnBackUpReports As String) As System.Threading.Tasks.Task(Of String) Implements KickOff_V15.SVCMain.ISvcMain.FBackupAsync
-        Return MyBase.Channel.FBackupAsync(StrDBName, BlnBackupExe, BlnBackUpReports)
+        Return System.Threading.Tasks.Task.Run(Function() MyBase.Channel.FBackup(StrDBName, BlnBackupExe, BlnBackUpReports))
     End Function
     
     Public Function FGetBackup_Path(ByVal StrSessionId As String) As String Implements KickOff_V15.SVCMain.ISvcMain.FGetBackup_Path
@@ -73,7 +75,7 @@ Public Class SvcMainClient
     End Function
     
     Public Function FGetBackup_PathAsync(ByVal StrSessionId As String) As System.Threading.Tasks.Task(Of String) Implements KickOff_V15.SVCMain.ISvcMain.FGetBackup_PathAsync
-        Return MyBase.Channel.FGetBackup_PathAsync(StrSessionId)
+        Return System.Threading.Tasks.Task.Run(Function() MyBase.Channel.FGetBackup_Path(StrSessionId))
     End Function
     
     Public Function FGetCompanyDBName(ByVal StrSessionId As String) As String Implements KickOff_V15.SVCMain.ISvcMain.FGetCompanyDBName
@@ -81,7 +83,7 @@ Public Class SvcMainClient
     End Function
     
     Public Function FGetCompanyDBNameAsync(ByVal StrSessionId As String) As System.Threading.Tasks.Task(Of String) Implements KickOff_V15.SVCMain.ISvcMain.FGetCompanyDBNameAsync
-        Return MyBase.Channel.FGetCompanyDBNameAsync(StrSessionId)
+        Return System.Threading.Tasks.Task.Run(Function() MyBase.Channel.FGetCompanyDBName(StrSessionId))
     End Function
     
     Public Function FGetFileDBName(ByVal StrSessionId As String) As String Implements KickOff_V15.SVCMain.ISvcMain.FGetFileDBName
@@ -89,7 +91,7 @@ Public Class SvcMainClient
     End Function
     
     Public Function FGetFileDBNameAsync(ByVal StrSessionId As String) As System.Threading.Tasks.Task(Of String) Implements KickOff_V15.SVCMain.ISvcMain.FGetFileDBNameAsync
-        Return MyBase.Channel.FGetFileDBNameAsync(StrSessionId)
+        Return System.Threading.Tasks.Task.Run(Function() MyBase.Channel.FGetFileDBName(StrSessionId))
     End Function
     
     ''' <summary>
@@ -101,7 +103,7 @@ Public Class SvcMainClient
     End Sub
     
     Public Function FSetDBNameAsync(ByVal StrdbName As String, ByVal StrLogdbName As String) As System.Threading.Tasks.Task Implements KickOff_V15.SVCMain.ISvcMain.FSetDBNameAsync
-        Return MyBase.Channel.FSetDBNameAsync(StrdbName, StrLogdbName)
+        Return System.Threading.Tasks.Task.Run(Sub() MyBase.Channel.FSetDBName(StrdbName, StrLogdbName))
     End Function
     
     Public Function FGetAllUsers(ByVal StrUserName As String) As String Implements KickOff_V15.SVCMain.ISvcMain.FGetAllUsers
@@ -109,7 +111,7 @@ Public Class SvcMainClient
     End Function
     
     Public Function FGetAllUsersAsync(ByVal StrUserName As String) As System.Threading.Tasks.Task(Of String) Implements KickOff_V15.SVCMain.ISvcMain.FGetAllUsersAsync
-        Return MyBase.Channel.FGetAllUsersAsync(StrUserName)
+        Return System.Threading.Tasks.Task.Run(Function() MyBase.Channel.FGetAllUsers(StrUserName))
     End Function
     
     ''' <summary>
@@ -143,7 +145,7 @@ Public Class SvcMainClient
     
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public Function FGetDataByteArrayAsync(ByVal request As KickOff_V15.SVCMain.ClsQueryInfo) As System.Threading.Tasks.Task(Of KickOff_V15.SVCMain.ClsDataInfo) Implements KickOff_V15.SVCMain.ISvcMain.FGetDataByteArrayAsync
-        Return MyBase.Channel.FGetDataByteArrayAsync(request)
+        Return System.Threading.Tasks.Task.Run(Function() MyBase.Channel.FGetDataByteArray(request))
     End Function
     
     ''' <summary>
@@ -187,7 +189,7 @@ Public Class SvcMainClient
     ''' themselves and read the IResult from the task.
     ''' </summary>
     Public Function FGetDataTableAsync(ByVal request As KickOff_V15.SVCMain.ClsQueryInfo) As System.Threading.Tasks.Task(Of KickOff_V15.SVCMain.IResult) Implements KickOff_V15.SVCMain.ISvcMain.FGetDataTableAsync
-        Return MyBase.Channel.FGetDataTableAsync(request)
+        Return System.Threading.Tasks.Task.Run(Function() MyBase.Channel.FGetDataTable(request))
     End Function
     
     ''' <summary>
@@ -199,7 +201,7 @@ Public Class SvcMainClient
     End Function
     
     Public Function FGetReportAsync(ByVal StrReportName As String, ByVal DtLastWriteTime As Date) As System.Threading.Tasks.Task(Of Byte()) Implements KickOff_V15.SVCMain.ISvcMain.FGetReportAsync
-        Return MyBase.Channel.FGetReportAsync(StrReportName, DtLastWriteTime)
+        Return System.Threading.Tasks.Task.Run(Function() MyBase.Channel.FGetReport(StrReportName, DtLastWriteTime))
     End Function
     
     ''' <summary>
@@ -228,7 +230,7 @@ Public Class SvcMainClient
     
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
     Public Function FDownloadFolderAsync(ByVal request As KickOff_V15.SVCMain.ClsDataInfo) As System.Threading.Tasks.Task(Of KickOff_V15.SVCMain.ClsDataInfo) Implements KickOff_V15.SVCMain.ISvcMain.FDownloadFolderAsync
-        Return MyBase.Channel.FDownloadFolderAsync(request)
+        Return System.Threading.Tasks.Task.Run(Function() MyBase.Channel.FDownloadFolder(request))
     End Function
     
     ''' <summary>
@@ -252,7 +254,7 @@ Public Class SvcMainClient
     End Function
     
     Public Function FExecuteCommandArrayAsync(ByVal StrSessionId As String, ByVal CmdAry() As KickOff_V15.SVCMain.ClsCompositeTypeStruCommandArray, ByVal ConnectionType As KickOff_V15.SVCMain.ClsCompositeTypeConnectionType) As System.Threading.Tasks.Task(Of Object()) Implements KickOff_V15.SVCMain.ISvcMain.FExecuteCommandArrayAsync
-        Return MyBase.Channel.FExecuteCommandArrayAsync(StrSessionId, CmdAry, ConnectionType)
+        Return System.Threading.Tasks.Task.Run(Function() MyBase.Channel.FExecuteCommandArray(StrSessionId, CmdAry, ConnectionType))
     End Function
     
     ''' <summary>
@@ -263,7 +265,7 @@ Public Class SvcMainClient
     End Function
     
     Public Function FExecuteScalarAsync(ByVal StrSessionId As String, ByVal StrSQL As String, ByVal ConnectionType As KickOff_V15.SVCMain.ClsCompositeTypeConnectionType) As System.Threading.Tasks.Task(Of Object()) Implements KickOff_V15.SVCMain.ISvcMain.FExecuteScalarAsync
-        Return MyBase.Channel.FExecuteScalarAsync(StrSessionId, StrSQL, ConnectionType)
+        Return System.Threading.Tasks.Task.Run(Function() MyBase.Channel.FExecuteScalar(StrSessionId, StrSQL, ConnectionType))
     End Function
     
     ''' <summary>
@@ -274,7 +276,7 @@ Public Class SvcMainClient
     End Function
     
     Public Function FExecuteCommandAsync(ByVal StrSessionId As String, ByVal StrSQL As String, ByVal ConnectionType As KickOff_V15.SVCMain.ClsCompositeTypeConnectionType, ByVal StrucParamter() As KickOff_V15.SVCMain.ClsCompositeTypeStrucParameter) As System.Threading.Tasks.Task(Of String()) Implements KickOff_V15.SVCMain.ISvcMain.FExecuteCommandAsync
-        Return MyBase.Channel.FExecuteCommandAsync(StrSessionId, StrSQL, ConnectionType, StrucParamter)
+        Return System.Threading.Tasks.Task.Run(Function() MyBase.Channel.FExecuteCommand(StrSessionId, StrSQL, ConnectionType, StrucParamter))
     End Function
     
     ''' <summary>
@@ -286,7 +288,7 @@ Public Class SvcMainClient
     End Function
     
     Public Function FLogInViaUserAuthenticationAsync(ByVal StrUserName As String, ByVal StrUserPassword As String, ByVal StrLocalIPAddress As String, ByVal StrExternalIPAddress As String, ByVal StrSystemName As String, ByVal StrProcessorID As String, ByVal StrMACAddress As String) As System.Threading.Tasks.Task(Of String) Implements KickOff_V15.SVCMain.ISvcMain.FLogInViaUserAuthenticationAsync
-        Return MyBase.Channel.FLogInViaUserAuthenticationAsync(StrUserName, StrUserPassword, StrLocalIPAddress, StrExternalIPAddress, StrSystemName, StrProcessorID, StrMACAddress)
+        Return System.Threading.Tasks.Task.Run(Function() MyBase.Channel.FLogInViaUserAuthentication(StrUserName, StrUserPassword, StrLocalIPAddress, StrExternalIPAddress, StrSystemName, StrProcessorID, StrMACAddress))
     End Function
     
     ''' <summary>
@@ -299,7 +301,7 @@ Public Class SvcMainClient
     End Function
     
     Public Function FLoginViaDBAuthenticationAsync(ByVal StrLocalIPAddress As String, ByVal StrExternalIPAddress As String, ByVal StrSystemName As String, ByVal StrProcessorID As String, ByVal StrMACAddress As String, ByVal StrPassword As String) As System.Threading.Tasks.Task(Of String) Implements KickOff_V15.SVCMain.ISvcMain.FLoginViaDBAuthenticationAsync
-        Return MyBase.Channel.FLoginViaDBAuthenticationAsync(StrLocalIPAddress, StrExternalIPAddress, StrSystemName, StrProcessorID, StrMACAddress, StrPassword)
+        Return System.Threading.Tasks.Task.Run(Function() MyBase.Channel.FLoginViaDBAuthentication(StrLocalIPAddress, StrExternalIPAddress, StrSystemName, StrProcessorID, StrMACAddress, StrPassword))
     End Function
     
     ''' <summary>
@@ -310,7 +312,7 @@ Public Class SvcMainClient
     End Function
     
     Public Function FChkSystemIsServerAsync(ByVal StrSessionId As String, ByVal StrLocalIPAddress As String, ByVal StrSystemName As String, ByVal StrProcessorID As String, ByVal StrMACAddress As String) As System.Threading.Tasks.Task(Of String) Implements KickOff_V15.SVCMain.ISvcMain.FChkSystemIsServerAsync
-        Return MyBase.Channel.FChkSystemIsServerAsync(StrSessionId, StrLocalIPAddress, StrSystemName, StrProcessorID, StrMACAddress)
+        Return System.Threading.Tasks.Task.Run(Function() MyBase.Channel.FChkSystemIsServer(StrSessionId, StrLocalIPAddress, StrSystemName, StrProcessorID, StrMACAddress))
     End Function
 End Class
 
