@@ -28,6 +28,7 @@ Public Class SvcMainService
         End SyncLock
         Return OpenDb(DbName(connectionType))
     End Function
+
     Private Function DbName(ByVal connectionType As ClsCompositeTypeConnectionType) As String
         Select Case connectionType
             Case ClsCompositeTypeConnectionType.Company : Return companyDbName
