@@ -34,15 +34,22 @@ Public Class BatchTests
             name.ObjVarData = "Widget"
             Dim saved As ClsCompositeTypeStruCommandArray = Command(ClsCompositeTypeEAction.ExcuteScalar, "SELECT No || ' ' || Name FROM Docs WHERE No = @No", "Saved")
             saved.EDDataType = ClsCompositeTypeEDataType.TString
+            Dim docs As ClsCompositeTypeStruCommandArray = Command(ClsCompositeTypeEAction.ExcuteScalar, "SELECT No, Name FROM Docs ORDER BY No", "Docs")
+            docs.EDDataType = ClsCompositeTypeEDataType.TDataTable
             Dim batch As ClsCompositeTypeStruCommandArray() = {
                 name,
                 Command(ClsCompositeTypeEAction.GenerateNumberSystem, "SELECT MAX(No) FROM Docs", "No"),
                 Command(ClsCompositeTypeEAction.ExecuteNonQuery, "INSERT INTO Docs VALUES (@No, @Name)"),
                 saved,
+                docs,
                 LogCommand()}
 
-            Assert.Equal(New Object() {True, "Widget", 1L, "1 Widget"}, client.FExecuteCommandArray(sessionId, batch, ClsCompositeTypeConnectionType.Company))
-            Assert.Equal(New Object() {True, "Widget", 2L, "2 Widget"}, client.FExecuteCommandArray(sessionId, batch, ClsCompositeTypeConnectionType.Company))
+            Assert.Equal(New Object() {True, "Widget", 1L, "1 Widget"}, client.FExecuteCommandArray(sessionId, batch, ClsCompositeTypeConnectionType.Company).Take(4))
+            Dim second As Object() = client.FExecuteCommandArray(sessionId, batch, ClsCompositeTypeConnectionType.Company)
+            Assert.Equal(New Object() {True, "Widget", 2L, "2 Widget"}, second.Take(4))
+            Dim table As New DataTable()
+            table.ReadXml(New StringReader(CStr(second(4))))
+            Assert.Equal({"1 Widget", "2 Widget"}, table.Rows.Cast(Of DataRow)().Select(Function(r) String.Join(" ", r.ItemArray)))
             Assert.Equal({"1 Widget", "2 Widget"}, Rows(client, sessionId, "SELECT * FROM Docs ORDER BY No", ClsCompositeTypeConnectionType.Company))
             Assert.Equal({"Transaction Edit D1", "Transaction Edit D1"}, Rows(client, sessionId, "SELECT TransactionType, Mode, StrCode FROM Log", ClsCompositeTypeConnectionType.LogServer))
         End Using

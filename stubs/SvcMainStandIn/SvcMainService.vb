@@ -258,7 +258,12 @@ Public Class SvcMainService
     Private Shared Function AsDataType(ByVal table As DataTable, ByVal dataType As ClsCompositeTypeEDataType) As Object
         Dim value As Object = FirstValue(table)
         Select Case dataType
-            Case ClsCompositeTypeEDataType.TDataTable : Return table
+            Case ClsCompositeTypeEDataType.TDataTable
+                ' The whole result as XML with its schema: DataTable is not a known type of FExecuteCommandArray's result.
+                Using writer As New StringWriter()
+                    table.WriteXml(writer, XmlWriteMode.WriteSchema)
+                    Return writer.ToString()
+                End Using
             Case ClsCompositeTypeEDataType.TLong : Return If(value Is Nothing, Nothing, CObj(Convert.ToInt64(value)))
             Case ClsCompositeTypeEDataType.TDouble : Return If(value Is Nothing, Nothing, CObj(Convert.ToDouble(value)))
             Case Else : Return If(value Is Nothing, Nothing, value.ToString())
