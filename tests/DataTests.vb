@@ -43,6 +43,12 @@ Public Class DataTests
             Assert.True(result.BlnResult)
             Assert.Equal(2L, result.DTTable.Rows(0)(0))
 
+            ' A key column repeated by a join keeps every row.
+            client.FExecuteCommand(sessionId, "CREATE TABLE Stock(Code TEXT PRIMARY KEY)", ClsCompositeTypeConnectionType.Company, Nothing)
+            client.FExecuteCommand(sessionId, "INSERT INTO Stock VALUES ('A1')", ClsCompositeTypeConnectionType.Company, Nothing)
+            Assert.True(client.FGetDataTable("SELECT s.Code, i.Name FROM Stock s, Items i ORDER BY i.Name", sessionId, ClsCompositeTypeConnectionType.Company, Nothing, table, errMessage))
+            Assert.Equal({"A1 Apple", "A1 Banana"}, table.Rows.Cast(Of DataRow)().Select(Function(r) r("Code") & " " & r("Name")))
+
             Assert.False(client.FGetDataTable("SELECT FROM", sessionId, ClsCompositeTypeConnectionType.Company, Nothing, table, errMessage))
             Assert.Contains("syntax error", errMessage)
             Assert.False(client.FGetDataTable("SELECT 1", "unknown", ClsCompositeTypeConnectionType.Company, Nothing, table, errMessage))

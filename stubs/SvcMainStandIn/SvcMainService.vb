@@ -68,8 +68,9 @@ Public Class SvcMainService
     Private Function Query(ByVal connection As SqliteConnection, ByVal transaction As SqliteTransaction, ByVal sql As String, ByVal parameters As IEnumerable(Of KeyValuePair(Of String, Object))) As DataTable
         Dim table As New DataTable("Table")
         Using command As SqliteCommand = NewCommand(connection, transaction, sql, parameters)
-            Using reader As SqliteDataReader = command.ExecuteReader()
-                table.Load(reader)
+            ' Fill, not Load: Load takes the key columns' constraints, so a join that repeats a key loses rows.
+            Using adapter As New SqliteDataAdapter(command)
+                adapter.Fill(table)
             End Using
         End Using
         Return table
