@@ -69,6 +69,8 @@ Public Class BatchTests
             Dim insert As ClsCompositeTypeStruCommandArray = Command(ClsCompositeTypeEAction.ExecuteNonQuery, "INSERT INTO Docs VALUES (1, 'x')")
 
             Assert.Equal(New Object() {False, 7, "Document exists"}, client.FExecuteCommandArray(sessionId, {LogCommand(), insert, check}, ClsCompositeTypeConnectionType.Company))
+            check.StrQuery = "SELECT Name FROM Docs"
+            Assert.Equal(New Object() {False, 7, "Document exists"}, client.FExecuteCommandArray(sessionId, {insert, check}, ClsCompositeTypeConnectionType.Company))
             Dim failed As Object() = client.FExecuteCommandArray(sessionId, {LogCommand(), insert, bad}, ClsCompositeTypeConnectionType.Company)
             Assert.Equal({False, 9}, failed.Take(2))
             Assert.Contains("no such table", CStr(failed(2)))

@@ -229,7 +229,7 @@ Public Class SvcMainService
                                 End If
                             Case ClsCompositeTypeEAction.Checking
                                 Dim value As Object = FirstValue(Query(connection, transaction, current.StrQuery, parameters))
-                                If value IsNot Nothing AndAlso Convert.ToDouble(value) <> 0 Then Return New Object() {False, current.IntMessageNo, current.StrMessage}
+                                If value IsNot Nothing AndAlso Not (IsNumeric(value) AndAlso Convert.ToDouble(value) = 0) Then Return New Object() {False, current.IntMessageNo, current.StrMessage}
                             Case ClsCompositeTypeEAction.GenerateNumberSystem
                                 Dim value As Object = FirstValue(Query(connection, transaction, current.StrQuery, parameters))
                                 setVariable(current.StrVarName, If(value Is Nothing, 1L, Convert.ToInt64(value) + 1))
