@@ -247,7 +247,6 @@ Public Structure ClsCompositeTypeStruCommandArray
     End Sub
 End Structure
 
-#Region "TypIP_2"
 ''' <summary>
 ''' One field name and value pair sent with a command. Both are plain strings, and as a
 ''' Structure it is copied on every assignment or array read.
@@ -321,7 +320,6 @@ Public Structure ClsCompositeTypeStrucParameter
         RaiseEvent PropertyChanged(Me, New System.ComponentModel.PropertyChangedEventArgs(propertyName))
     End Sub
 End Structure
-#End Region
 
 ''' <summary>
 ''' Log details attached to a saved transaction. As a Class it is shared by reference between
