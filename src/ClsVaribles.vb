@@ -331,7 +331,6 @@ End Structure
  System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "4.0.0.0"),
  System.Runtime.Serialization.DataContractAttribute(Name:="Log.Detail", [Namespace]:="http://schemas.datacontract.org/2004/07/WCF")>
 Public Class LogDetail
-    Inherits Object
     Implements System.Runtime.Serialization.IExtensibleDataObject, System.ComponentModel.INotifyPropertyChanged
 
     ''' <summary>

@@ -135,10 +135,7 @@ Public Class SvcMainClient
         inValue.StrSessionId = StrSessionId
         inValue.ConnnectionType = ConnnectionType
         inValue.StrucPara = StrucPara
-        ' The cast to ISvcMain makes the call go through the interface member that takes the
-        ' whole request object. That member forwards to the channel, so this is not a call
-        ' back into this unpacked overload.
-        Dim retVal As KickOff_V15.SVCMain.ClsDataInfo = CType(Me,KickOff_V15.SVCMain.ISvcMain).FGetDataByteArray(inValue)
+        Dim retVal As KickOff_V15.SVCMain.ClsDataInfo = Me.FGetDataByteArray(inValue)
         StmData = retVal.StmData
         Return retVal.IntLength
     End Function
@@ -159,7 +156,7 @@ Public Class SvcMainClient
         inValue.StrSessionId = StrSessionId
         inValue.ConnnectionType = ConnnectionType
         inValue.StrucPara = StrucPara
-        Return CType(Me,KickOff_V15.SVCMain.ISvcMain).FGetDataByteArrayAsync(inValue)
+        Return Me.FGetDataByteArrayAsync(inValue)
     End Function
     
     <System.ComponentModel.EditorBrowsableAttribute(System.ComponentModel.EditorBrowsableState.Advanced)>  _
@@ -178,7 +175,7 @@ Public Class SvcMainClient
         inValue.StrSessionId = StrSessionId
         inValue.ConnnectionType = ConnnectionType
         inValue.StrucPara = StrucPara
-        Dim retVal As KickOff_V15.SVCMain.IResult = CType(Me,KickOff_V15.SVCMain.ISvcMain).FGetDataTable(inValue)
+        Dim retVal As KickOff_V15.SVCMain.IResult = Me.FGetDataTable(inValue)
         DTTable = retVal.DTTable
         ErrMessage = retVal.ErrMessage
         Return retVal.BlnResult
@@ -223,7 +220,7 @@ Public Class SvcMainClient
         Dim inValue As KickOff_V15.SVCMain.ClsDataInfo = New KickOff_V15.SVCMain.ClsDataInfo()
         inValue.IntLength = IntLength
         inValue.StmData = StmData
-        Dim retVal As KickOff_V15.SVCMain.ClsDataInfo = CType(Me,KickOff_V15.SVCMain.ISvcMain).FDownloadFolder(inValue)
+        Dim retVal As KickOff_V15.SVCMain.ClsDataInfo = Me.FDownloadFolder(inValue)
         IntLength = retVal.IntLength
         StmData = retVal.StmData
     End Sub
@@ -242,7 +239,7 @@ Public Class SvcMainClient
         Dim inValue As KickOff_V15.SVCMain.ClsDataInfo = New KickOff_V15.SVCMain.ClsDataInfo()
         inValue.IntLength = IntLength
         inValue.StmData = StmData
-        Return CType(Me,KickOff_V15.SVCMain.ISvcMain).FDownloadFolderAsync(inValue)
+        Return Me.FDownloadFolderAsync(inValue)
     End Function
     
     ''' <summary>
