@@ -164,7 +164,7 @@ Public Structure ClsStructureStrucLogHeaderTable
     
     ''' <summary>
     ''' This is a Structure, so assigning it to another variable copies the handler list with
-    ''' the data. A handler added to one copy also fires for changes made through the other.
+    ''' the data. A handler added before the copy fires for changes made through either copy.
     ''' </summary>
     Public Event PropertyChanged As System.ComponentModel.PropertyChangedEventHandler Implements System.ComponentModel.INotifyPropertyChanged.PropertyChanged
     
@@ -307,13 +307,11 @@ Public Structure ClsStructureStrucLogLineTable
 End Structure
 
 ''' <summary>
-''' The namespace literal is split across two lines but joins to the same namespace as the other
-''' contracts. Both parts must stay together for the wire names to match.
+''' One change to be logged: what was changed, by whom and from where, and its old and new values.
 ''' </summary>
 <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Runtime.Serialization", "4.0.0.0"),  _
  System.Diagnostics.DebuggerStepThroughAttribute(),  _
- System.Runtime.Serialization.DataContractAttribute(Name:="ClsStructure.StructSaving", [Namespace]:="http://schemas.datacontract.org/2004/07/" & _ 
-    "WCF"),  _
+ System.Runtime.Serialization.DataContractAttribute(Name:="ClsStructure.StructSaving", [Namespace]:="http://schemas.datacontract.org/2004/07/WCF"),  _
  System.SerializableAttribute()>  _
 Public Structure ClsStructureStructSaving
     Implements System.Runtime.Serialization.IExtensibleDataObject, System.ComponentModel.INotifyPropertyChanged
