@@ -1,6 +1,3 @@
-Imports System.Runtime.Serialization
-
-
 ''' <summary>
 ''' Each method forwards to the channel held by ClientBase. The channel opens on first use. Once
 ''' it has faulted it cannot be used again: abort this client and create a new one. Close or
